@@ -1,0 +1,75 @@
+''' <summary>
+''' Mono's Windows Forms binds the designer's data paths otherwise than .NET does; on Mono the form
+''' makes its bindings so that they work there as they do on Windows.
+''' </summary>
+Partial Public Class DataControl
+    Inherits System.Windows.Forms.Form
+
+    Private BindingPlaceholder As DataRow
+
+    Protected Overrides Sub OnHandleCreated(ByVal e As System.EventArgs)
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso BindingPlaceholder Is Nothing Then
+            BindOnMono()
+        End If
+        MyBase.OnHandleCreated(e)
+    End Sub
+
+    Private Sub BindOnMono()
+        ' A binding to Name.rlnName_pKa reads Name's current row, which fails while Name has none:
+        ' the bindings are made on a placeholder row, which DataControl_Load removes.
+        BindingPlaceholder = objds_pKa.Name.NewRow()
+        BindingPlaceholder("Name_ID") = -1
+        objds_pKa.Name.Rows.Add(BindingPlaceholder)
+
+        ' The pKa grid moves its current row before it has read a new list of pKa rows, and fails:
+        ' it shows the current compound's list of pKa rows, taken when that list changes.
+        Dim Context As New BindingContext()
+        AddHandler Context(objds_pKa, "Name.rlnName_pKa").PositionChanged, AddressOf pKaPositionChanged
+
+        ' List controls take their list from BindingContext(DataSource), and their members without
+        ' the path to that list.
+        For Each List As ListControl In New ListControl() {cboName, lst_pKa, lstHNumber}
+            Dim ListPath As String = List.DisplayMember.Substring(0, List.DisplayMember.LastIndexOf("."c))
+            List.BindingContext = New ListBindingContext(objds_pKa, Context(objds_pKa, ListPath))
+            List.DisplayMember = List.DisplayMember.Substring(ListPath.Length + 1)
+        Next
+        cboName.ValueMember = "MoleWeight"
+        Me.BindingContext = Context
+        pKaPositionChanged(Context(objds_pKa, "Name.rlnName_pKa"), EventArgs.Empty)
+    End Sub
+
+    Private Sub RemoveBindingPlaceholder()
+        If BindingPlaceholder Is Nothing Then Exit Sub
+        Try
+            objds_pKa.Name.Rows.Remove(BindingPlaceholder)
+            ' Leaving the placeholder for the row after it keeps the position: the pKa list is read
+            ' again.
+            CType(BindingContext(objds_pKa, "Name"), CurrencyManager).Refresh()
+            If BindingContext(objds_pKa, "Name.rlnName_pKa").Count > 0 Then BindingContext(objds_pKa, "Name.rlnName_pKa").Position = 0
+        Catch ex As IndexOutOfRangeException
+            ' An empty database: the bindings to Name.rlnName_pKa keep the placeholder's empty list.
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Also clears the boxes bound to the pKa list when it is empty, as .NET does and Mono does
+    ''' not.
+    ''' </summary>
+    Private Sub pKaPositionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim pKaList As CurrencyManager = CType(sender, CurrencyManager)
+        grdpKa.SetDataBinding(pKaList.List, "")
+        If pKaList.Count = 0 Then
+            txt_pKaValue.Text = ""
+            txtSolvent.Text = ""
+            txtRef.Text = ""
+        End If
+    End Sub
+
+    Private Class ListBindingContext
+        Inherits BindingContext
+
+        Public Sub New(ByVal DataSource As Object, ByVal Manager As BindingManagerBase)
+            Add(DataSource, Manager)
+        End Sub
+    End Class
+End Class
