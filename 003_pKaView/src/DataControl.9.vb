@@ -34,6 +34,21 @@ Partial Public Class DataControl
             List.DisplayMember = List.DisplayMember.Substring(ListPath.Length + 1)
         Next
         cboName.ValueMember = "MoleWeight"
+
+        ' Ending an edit does not read the bound boxes first, and leaving a box writes its value
+        ' even when unchanged: a box writes a new value into its row at once, and only then.
+        ' Cancelling an edit, or all changes (Cancel All, or No to saving them when leaving edit
+        ' mode), does not show the rows again: they are shown.
+        For Each Box As Control In Controls
+            For Each BoxBinding As Binding In Box.DataBindings
+                BoxBinding.DataSourceUpdateMode = DataSourceUpdateMode.Never
+                AddHandler Box.TextChanged, AddressOf BoundTextChanged
+            Next
+        Next
+        AddHandler CType(Context(objds_pKa, "Name"), CurrencyManager).ItemChanged, AddressOf BoundItemChanged
+        AddHandler CType(Context(objds_pKa, "Name.rlnName_pKa"), CurrencyManager).ItemChanged, AddressOf BoundItemChanged
+        AddHandler cmdCancelAll.Click, AddressOf ShowRejectedRows
+        AddHandler cmdEdit.Click, AddressOf ShowRejectedRows
         Me.BindingContext = Context
         pKaPositionChanged(Context(objds_pKa, "Name.rlnName_pKa"), EventArgs.Empty)
     End Sub
@@ -63,6 +78,34 @@ Partial Public Class DataControl
             txtSolvent.Text = ""
             txtRef.Text = ""
         End If
+    End Sub
+
+    Private Sub BoundTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim BoxBinding As Binding = CType(sender, Control).DataBindings("Text")
+        Dim List As BindingManagerBase = BoxBinding.BindingManagerBase
+        If List Is Nothing OrElse List.Position < 0 OrElse List.Position >= List.Count Then Exit Sub
+        Dim Row As DataRowView = CType(List.Current, DataRowView)
+        Dim Value As Object = Row(BoxBinding.BindingMemberInfo.BindingField)
+        If CType(sender, Control).Text <> If(IsDBNull(Value), "", CStr(Value)) Then
+            Row.BeginEdit()
+            BoxBinding.WriteValue()
+        End If
+    End Sub
+
+    Private Sub BoundItemChanged(ByVal sender As Object, ByVal e As ItemChangedEventArgs)
+        If e.Index >= 0 AndAlso e.Index = CType(sender, CurrencyManager).Position Then ShowCurrentRow(CType(sender, CurrencyManager))
+    End Sub
+
+    Private Sub ShowCurrentRow(ByVal List As BindingManagerBase)
+        If List.Position < 0 OrElse List.Position >= List.Count Then Exit Sub
+        For Each ListBinding As Binding In List.Bindings
+            ListBinding.ReadValue()
+        Next
+    End Sub
+
+    Private Sub ShowRejectedRows(ByVal sender As Object, ByVal e As System.EventArgs)
+        ShowCurrentRow(BindingContext(objds_pKa, "Name"))
+        ShowCurrentRow(BindingContext(objds_pKa, "Name.rlnName_pKa"))
     End Sub
 
     Private Class ListBindingContext

@@ -85,8 +85,16 @@ Public NotInheritable Class Session
         End Try
     End Sub
 
+    ''' <summary>Clicks a button (which takes the focus, as under the mouse) or a menu item.</summary>
     Public Sub Click(ByVal Item As Object, Optional ByVal Result As DialogResult = DialogResult.Yes)
+        If TypeOf Item Is Control Then Item.Focus()
         Answer(Result, Sub() Item.PerformClick())
+    End Sub
+
+    ''' <summary>Types the text into the box, which has the focus meanwhile.</summary>
+    Public Sub Type(ByVal Box As Control, ByVal Text As String)
+        Box.Focus()
+        Box.Text = Text
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -15,4 +15,13 @@ Public Class StartTests
             Assert.True(Form.opFindName.Checked)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub StartOnAnEmptyDatabaseShowsNoRecords()
+        Using Session As New Session(Seeded:=False)
+            Assert.Equal("No Records", Session.Form.lblNavLocation.Text)
+            Assert.Equal("", Session.Form.txtMoleWeight.Text)
+            Assert.Equal(0, Session.Query("SELECT * FROM Name").Rows.Count)
+        End Using
+    End Sub
 End Class
