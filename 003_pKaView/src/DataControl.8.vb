@@ -33,7 +33,7 @@ Partial Public Class DataControl
         opFindName.Checked = True
         objds_pKa_PositionChanged()
 
-        SplashScreenClass.Hide()
+        SplashScreenClass.Close()
         MainFormLoading = False
     End Sub
 
@@ -226,7 +226,8 @@ Partial Public Class DataControl
             SplashScreenClass.Show()
             SplashScreenClass.Refresh()
         Else
-            SplashScreenClass.cmdOK.Visible = True
+            ' A new form each time: under Mono a form shown before comes back disabled as a dialog.
+            SplashScreenClass = New SplashScreen.SplashScreenClass()
             SplashScreenClass.ShowDialog(Me)
         End If
     End Sub
