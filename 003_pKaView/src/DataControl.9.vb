@@ -6,6 +6,7 @@ Partial Public Class DataControl
     Inherits System.Windows.Forms.Form
 
     Private BindingPlaceholder As DataRow
+    Private pKaFollowsName As EventHandler
 
     Protected Overrides Sub OnHandleCreated(ByVal e As System.EventArgs)
         If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso BindingPlaceholder Is Nothing Then
@@ -17,14 +18,21 @@ Partial Public Class DataControl
     Private Sub BindOnMono()
         ' A binding to Name.rlnName_pKa reads Name's current row, which fails while Name has none:
         ' the bindings are made on a placeholder row, which DataControl_Load removes.
-        BindingPlaceholder = objds_pKa.Name.NewRow()
-        BindingPlaceholder("Name_ID") = -1
-        objds_pKa.Name.Rows.Add(BindingPlaceholder)
+        BindingPlaceholder = objds_pKa.Name.Rows.Add(Nothing, Nothing, Nothing, Nothing, -1)
 
         ' The pKa grid moves its current row before it has read a new list of pKa rows, and fails:
         ' it shows the current compound's list of pKa rows, taken when that list changes.
         Dim Context As New BindingContext()
         AddHandler Context(objds_pKa, "Name.rlnName_pKa").PositionChanged, AddressOf pKaPositionChanged
+
+        ' The pKa list reads Name's current row whenever Name moves, and fails when Name is left
+        ' with no row: it follows Name only while Name has rows. An empty list leaves its bound
+        ' boxes as they were: they are emptied.
+        Dim NameList As BindingManagerBase = Context(objds_pKa, "Name")
+        Dim Handlers As Reflection.FieldInfo = GetType(BindingManagerBase).GetField("onPositionChangedHandler", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        pKaFollowsName = CType(Handlers.GetValue(NameList), EventHandler)
+        Handlers.SetValue(NameList, Nothing)
+        AddHandler NameList.PositionChanged, AddressOf NamePositionChanged
 
         ' List controls take their list from BindingContext(DataSource), and their members without
         ' the path to that list.
@@ -55,29 +63,31 @@ Partial Public Class DataControl
 
     Private Sub RemoveBindingPlaceholder()
         If BindingPlaceholder Is Nothing Then Exit Sub
-        Try
-            objds_pKa.Name.Rows.Remove(BindingPlaceholder)
-            ' Leaving the placeholder for the row after it keeps the position: the pKa list is read
-            ' again.
-            CType(BindingContext(objds_pKa, "Name"), CurrencyManager).Refresh()
-            If BindingContext(objds_pKa, "Name.rlnName_pKa").Count > 0 Then BindingContext(objds_pKa, "Name.rlnName_pKa").Position = 0
-        Catch ex As IndexOutOfRangeException
-            ' An empty database: the bindings to Name.rlnName_pKa keep the placeholder's empty list.
-        End Try
+        objds_pKa.Name.Rows.Remove(BindingPlaceholder)
+        ' Leaving the placeholder for the row after it keeps the position: the pKa list is read again.
+        CType(BindingContext(objds_pKa, "Name"), CurrencyManager).Refresh()
+        If BindingContext(objds_pKa, "Name.rlnName_pKa").Count > 0 Then BindingContext(objds_pKa, "Name.rlnName_pKa").Position = 0
     End Sub
 
-    ''' <summary>
-    ''' Also clears the boxes bound to the pKa list when it is empty, as .NET does and Mono does
-    ''' not.
-    ''' </summary>
     Private Sub pKaPositionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim pKaList As CurrencyManager = CType(sender, CurrencyManager)
         grdpKa.SetDataBinding(pKaList.List, "")
-        If pKaList.Count = 0 Then
-            txt_pKaValue.Text = ""
-            txtSolvent.Text = ""
-            txtRef.Text = ""
+        If pKaList.Count = 0 Then ClearBoxes(pKaList)
+    End Sub
+
+    Private Sub NamePositionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        If CType(sender, BindingManagerBase).Count > 0 Then
+            pKaFollowsName(sender, e)
+        Else
+            ClearBoxes(CType(sender, BindingManagerBase))
+            ClearBoxes(BindingContext(objds_pKa, "Name.rlnName_pKa"))
         End If
+    End Sub
+
+    Private Sub ClearBoxes(ByVal List As BindingManagerBase)
+        For Each ListBinding As Binding In List.Bindings
+            CType(ListBinding.BindableComponent, Control).Text = ""
+        Next
     End Sub
 
     Private Sub BoundTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -13,6 +13,7 @@ Public Class ds_pKa
         AddColumns(pKaTable, GetType(Integer), "Name_ID", "pKa_ID", "pKa_No")
         AddColumns(pKaTable, GetType(String), "pKa_Value", "Reference", "Solvent")
         pKaTable.Columns("pKa_ID").AutoIncrement = True
+        pKaTable.Columns("pKa_ID").AutoIncrementSeed = 1
         pKaTable.PrimaryKey = New DataColumn() {pKaTable.Columns("pKa_ID")}
         Tables.Add(NameTable)
         Tables.Add(pKaTable)
@@ -48,6 +49,7 @@ Public Class ds_pKa
             AddColumns(Me, GetType(Byte()), "StructureAcid", "StructureBase", "StructureCompound")
             AddColumns(Me, GetType(Short), "ValueSuppliedBy")
             Columns("Name_ID").AutoIncrement = True
+            Columns("Name_ID").AutoIncrementSeed = 1
             PrimaryKey = New DataColumn() {Columns("Name_ID")}
         End Sub
 

@@ -3,7 +3,7 @@ Imports System.IO
 Public Class MenuTests
 
     <Fact>
-    Public Sub CopyAndPasteTextBetweenBoxes()
+    Public Sub CopyAndPasteTextBetweenBoxesAndAPictureOnlyIntoAStructure()
         Using Session As New Session()
             Dim Form As DataControl = Session.Form
             Form.txtCompoundName.Focus()
@@ -11,20 +11,20 @@ Public Class MenuTests
             Form.txtFindName.Focus()
             Session.Click(Form.mnsEditPaste)
             Assert.Equal("Ethanoic acid", Form.txtFindName.Text)
+
+            Session.Click(Form.cmdEdit)
+            Form.picStructure.Focus()
+            Session.Click(Form.mnsEditPaste, DialogResult.OK)
+            Assert.Equal("pKaView: No picture data found in clipboard!", Assert.Single(Session.Messages))
         End Using
     End Sub
 
     <Fact>
-    Public Sub DeleteEmptiesTheFocusedStructureAndAPasteNeedsAPicture()
+    Public Sub DeleteEmptiesTheFocusedStructure()
         Using Session As New Session()
             Dim Form As DataControl = Session.Form
             Session.Click(Form.cmdEdit)
-            Form.txtCompoundName.Focus()
-            Session.Click(Form.mnsEditCopy)
             Form.picStructure.Focus()
-            Session.Click(Form.mnsEditPaste, DialogResult.OK)
-            Assert.Equal("pKaView: No picture data found in clipboard!", Assert.Single(Session.Messages))
-
             GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
                 .Invoke(Form, New Object() {New KeyEventArgs(Keys.Delete)})
             Assert.Null(Form.picStructure.Image)
