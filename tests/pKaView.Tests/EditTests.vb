@@ -1,11 +1,5 @@
 Public Class EditTests
 
-    Private Shared Function Value(ByVal Session As Session, ByVal Sql As String) As Object
-        Dim Rows As DataTable = Session.Query(Sql)
-        If Rows.Rows.Count = 0 Then Return Nothing
-        Return Rows.Rows(0)(0)
-    End Function
-
     <Fact>
     Public Sub EditAndUpdateSavesTheCompoundAndItsPKaValues()
         Using Session As New Session()
@@ -19,10 +13,10 @@ Public Class EditTests
             Session.Click(Form.cmdUpdate)
 
             Assert.Empty(Session.Messages)
-            Assert.Equal("Vinegar acid", Value(Session, "SELECT CompoundName FROM Name WHERE Name_ID = 1"))
-            Assert.Equal(60.1, Value(Session, "SELECT MoleWeight FROM Name WHERE Name_ID = 1"))
-            Assert.Equal(2L, Value(Session, "SELECT ValueSuppliedBy FROM Name WHERE Name_ID = 1"))
-            Assert.Equal("4.75", Value(Session, "SELECT pKa_Value FROM pKa WHERE pKa_ID = 1"))
+            Assert.Equal("Vinegar acid", Session.Value("SELECT CompoundName FROM Name WHERE Name_ID = 1"))
+            Assert.Equal(60.1, Session.Value("SELECT MoleWeight FROM Name WHERE Name_ID = 1"))
+            Assert.Equal(2L, Session.Value("SELECT ValueSuppliedBy FROM Name WHERE Name_ID = 1"))
+            Assert.Equal("4.75", Session.Value("SELECT pKa_Value FROM pKa WHERE pKa_ID = 1"))
             Assert.Equal("pKaView, edited by user", Form.txtValueSuppliedBy.Text)
 
             Session.Click(Form.cmdEdit)
@@ -61,12 +55,12 @@ Public Class EditTests
             Session.Click(Form.cmdEdit)
             Session.Click(Form.cmdNavNext)
             Session.Click(Form.cmdDelete, DialogResult.No)
-            Assert.Equal(1L, Value(Session, "SELECT COUNT(*) FROM Name WHERE Name_ID = 2"))
+            Assert.Equal(1L, Session.Value("SELECT COUNT(*) FROM Name WHERE Name_ID = 2"))
 
             Session.Click(Form.cmdDelete, DialogResult.Yes)
-            Assert.Equal(0L, Value(Session, "SELECT COUNT(*) FROM Name WHERE Name_ID = 2"))
-            Assert.Equal(0L, Value(Session, "SELECT COUNT(*) FROM pKa WHERE Name_ID = 2"))
-            Assert.Equal(1L, Value(Session, "SELECT COUNT(*) FROM pKa WHERE Name_ID = 1"))
+            Assert.Equal(0L, Session.Value("SELECT COUNT(*) FROM Name WHERE Name_ID = 2"))
+            Assert.Equal(0L, Session.Value("SELECT COUNT(*) FROM pKa WHERE Name_ID = 2"))
+            Assert.Equal(1L, Session.Value("SELECT COUNT(*) FROM pKa WHERE Name_ID = 1"))
             Assert.Equal(" of 2", Form.lblNavLocation.Text.Substring(1))
         End Using
     End Sub
@@ -113,8 +107,8 @@ Public Class EditTests
             Session.Click(Form.cmdNavNext)
             Session.Click(Form.cmdDelete_pKavalue)
             Session.Click(Form.cmdUpdate)
-            Assert.Equal(0L, Value(Session, "SELECT COUNT(*) FROM pKa WHERE pKa_ID = 3"))
-            Assert.Equal(1L, Value(Session, "SELECT COUNT(*) FROM pKa WHERE pKa_ID = 2"))
+            Assert.Equal(0L, Session.Value("SELECT COUNT(*) FROM pKa WHERE pKa_ID = 3"))
+            Assert.Equal(1L, Session.Value("SELECT COUNT(*) FROM pKa WHERE pKa_ID = 2"))
         End Using
     End Sub
 

@@ -29,7 +29,7 @@ Public Class MenuTests
                 .Invoke(Form, New Object() {New KeyEventArgs(Keys.Delete)})
             Assert.Null(Form.picStructure.Image)
             Session.Click(Form.cmdUpdate)
-            Assert.True(IsDBNull(Session.Query("SELECT StructureCompound FROM Name WHERE Name_ID = 1").Rows(0)(0)))
+            Assert.True(IsDBNull(Session.Value("SELECT StructureCompound FROM Name WHERE Name_ID = 1")))
         End Using
     End Sub
 

@@ -1,9 +1,5 @@
 Public Class SaveTests
 
-    Private Shared Function SavedName(ByVal Session As Session) As Object
-        Return Session.Query("SELECT CompoundName FROM Name WHERE Name_ID = 1").Rows(0)(0)
-    End Function
-
     <Fact>
     Public Sub LeavingEditModeWithNothingChangedAsksNothing()
         Using Session As New Session()
@@ -25,18 +21,18 @@ Public Class SaveTests
             Assert.Equal("Update: Save the changes to the database?", Assert.Single(Session.Messages))
             Assert.Equal("Exit &Edit", Form.cmdEdit.Text)
             Assert.Equal("Vinegar acid", Form.txtCompoundName.Text)
-            Assert.Equal("Ethanoic acid", SavedName(Session))
+            Assert.Equal("Ethanoic acid", Session.Value("SELECT CompoundName FROM Name WHERE Name_ID = 1"))
 
             Session.Click(Form.cmdEdit, DialogResult.No)
             Assert.Equal("&Edit", Form.cmdEdit.Text)
             Assert.Equal("Ethanoic acid", Form.txtCompoundName.Text)
-            Assert.Equal("Ethanoic acid", SavedName(Session))
+            Assert.Equal("Ethanoic acid", Session.Value("SELECT CompoundName FROM Name WHERE Name_ID = 1"))
 
             Session.Click(Form.cmdEdit)
             Session.Type(Form.txtCompoundName, "Vinegar acid")
             Session.Click(Form.cmdNavNext, DialogResult.Yes)
             Assert.Equal("2 of 3", Form.lblNavLocation.Text)
-            Assert.Equal("Vinegar acid", SavedName(Session))
+            Assert.Equal("Vinegar acid", Session.Value("SELECT CompoundName FROM Name WHERE Name_ID = 1"))
         End Using
     End Sub
 
@@ -64,7 +60,7 @@ Public Class SaveTests
 
             Session.Click(Form.cmdExit, DialogResult.Yes)
             Assert.True(Form.IsDisposed)
-            Assert.Equal("Vinegar acid", SavedName(Session))
+            Assert.Equal("Vinegar acid", Session.Value("SELECT CompoundName FROM Name WHERE Name_ID = 1"))
         End Using
     End Sub
 End Class

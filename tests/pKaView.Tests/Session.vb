@@ -61,6 +61,11 @@ Public NotInheritable Class Session
         Return Result
     End Function
 
+    ''' <summary>The first value that the SQL selects from the database file.</summary>
+    Public Function Value(ByVal Sql As String) As Object
+        Return Query(Sql).Rows(0)(0)
+    End Function
+
     ''' <summary>
     ''' Runs the action; each message box or dialog it opens is answered with the given result.
     ''' </summary>
