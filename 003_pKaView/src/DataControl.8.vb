@@ -148,7 +148,6 @@ Partial Public Class DataControl
                     blUpdateCanceled = True
                     Return DialogResult.Cancel
                 End Try
-                objds_pKa.Merge(ChangedRows)
                 objds_pKa.AcceptChanges()
                 DsSaved1.Clear()
                 daSavedNameTable.Fill(DsSaved1)

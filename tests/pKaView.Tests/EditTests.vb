@@ -124,7 +124,16 @@ Public Class EditTests
             Assert.Equal("Ethanoic acid", Form.txtCompoundName.Text)
             Assert.Equal("60.05", Form.txtMoleWeight.Text)
             Assert.Equal("4.76", Form.txt_pKaValue.Text)
+
+            Session.Click(Form.cmdUpdate)
             Assert.Empty(Session.Messages)
+            Assert.Equal("Ethanoic acid", Session.Value("SELECT CompoundName FROM Name WHERE Name_ID = 1"))
+            Assert.Equal("4.76", Session.Value("SELECT pKa_Value FROM pKa WHERE pKa_ID = 1"))
+            Assert.Equal(1, Form.lst_pKa.Items.Count)
+            Session.Type(Form.txt_pKaValue, "4.75")
+            Session.Click(Form.cmdUpdate)
+            Assert.Empty(Session.Messages)
+            Assert.Equal("4.75", Session.Value("SELECT pKa_Value FROM pKa WHERE pKa_ID = 1"))
         End Using
     End Sub
 End Class
