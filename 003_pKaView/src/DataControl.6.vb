@@ -314,6 +314,7 @@ Partial Public Class DataControl
         Catch
             MsgBox("Error Number: " & Err.Number & vbCrLf & "Error: " & Err.Description)
         End Try
+        blRestoringCurrentRecord = False
 
     End Sub
 

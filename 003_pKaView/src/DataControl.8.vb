@@ -58,11 +58,8 @@ Partial Public Class DataControl
             lblNavLocation.Text = (Position + 1).ToString() & " of " & Count.ToString()
         End If
 
-        ' The restore handlers have already put the restored values into these boxes.
-        If blRestoringCurrentRecord Then
-            blRestoringCurrentRecord = False
-            Exit Sub
-        End If
+        ' While a restore runs, its handler puts the restored values into these boxes.
+        If blRestoringCurrentRecord Then Exit Sub
 
         If Count = 0 Then
             txtMoleWeight.Text = ""

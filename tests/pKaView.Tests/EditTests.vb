@@ -136,4 +136,21 @@ Public Class EditTests
             Assert.Equal("4.75", Session.Value("SELECT pKa_Value FROM pKa WHERE pKa_ID = 1"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AfterRestoreTheNextCompoundShowsItsOwnWeight()
+        Using Session As New Session()
+            Dim Form As DataControl = Session.Form
+            Session.Click(Form.cmdEdit)
+            Session.Type(Form.txt_pKaValue, "1.1")
+            Session.Click(Form.cmdRestore)
+            Session.Click(Form.cmdDelete, DialogResult.Yes)
+            Assert.Equal("Benzenecarboxylic acid", Form.txtCompoundName.Text)
+            Assert.Equal("122.12", Form.txtMoleWeight.Text)
+            Assert.Equal("user", Form.txtValueSuppliedBy.Text)
+
+            Session.Click(Form.cmdUpdate)
+            Assert.Equal(122.12, Session.Value("SELECT MoleWeight FROM Name WHERE Name_ID = 2"))
+        End Using
+    End Sub
 End Class
