@@ -33,6 +33,9 @@ Partial Public Class DataControl
         pKaFollowsName = CType(Handlers.GetValue(NameList), EventHandler)
         Handlers.SetValue(NameList, Nothing)
         AddHandler NameList.PositionChanged, AddressOf NamePositionChanged
+        ' Name leaves a removed row at the end of its list without raising PositionChanged: its
+        ' position handlers run whenever its current row changes.
+        AddHandler NameList.CurrentChanged, AddressOf NameCurrentChanged
 
         ' List controls take their list from BindingContext(DataSource), and their members without
         ' the path to that list.
@@ -82,6 +85,10 @@ Partial Public Class DataControl
             ClearBoxes(CType(sender, BindingManagerBase))
             ClearBoxes(BindingContext(objds_pKa, "Name.rlnName_pKa"))
         End If
+    End Sub
+
+    Private Sub NameCurrentChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        GetType(CurrencyManager).GetMethod("OnPositionChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sender, New Object() {e})
     End Sub
 
     Private Sub ClearBoxes(ByVal List As BindingManagerBase)

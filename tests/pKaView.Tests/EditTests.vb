@@ -74,10 +74,16 @@ Public Class EditTests
             Session.Click(Form.cmdCancel)
             Assert.Equal("Ethanoic acid", Form.txtCompoundName.Text)
 
+            Session.Click(Form.cmdLast)
+            Session.Click(Form.cmdAdd_pKaValue)
+            Session.Type(Form.txt_pKaValue, "9.95")
+            Session.Click(Form.cmdUpdate)
             Session.Click(Form.cmdAdd)
             Assert.Equal("4 of 4", Form.lblNavLocation.Text)
             Session.Click(Form.cmdCancel)
-            Assert.Equal(" of 3", Form.lblNavLocation.Text.Substring(1))
+            Assert.Equal("3 of 3", Form.lblNavLocation.Text)
+            Assert.Equal("9.95", Form.lst_pKa.Text)
+            Assert.Equal("phenol", Form.cboName.Text)
 
             Session.Click(Form.cmdNavFirst)
             Session.Type(Form.txtCompoundName, "Changed")
