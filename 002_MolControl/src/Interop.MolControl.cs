@@ -59,7 +59,8 @@ namespace MolControl
 			Monitor.Enter(this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				// No helper list is held before the first add or after the last removal.
+				int count = (m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
 				if (0 < count)
 				{
@@ -125,7 +126,7 @@ namespace MolControl
 			Monitor.Enter(this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = (m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
 				if (0 < count)
 				{
