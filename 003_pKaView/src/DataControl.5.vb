@@ -799,6 +799,8 @@ Partial Public Class DataControl
                 End If
 
                 EditMode = False
+                ' The save above ends an add left open, so navigation and Delete come back.
+                EnableAdd_NavButtonsMenus()
 
                 .cmdEdit.Text = "&Edit"
 
@@ -874,16 +876,16 @@ Partial Public Class DataControl
 
             Dim byteBLOB() As Byte
             Dim xRowCount As Integer
-            ' Position is used directly as an index into Rows. That holds only while the bound
-            ' list shows the table's rows in the same order, with none filtered, sorted or pending
-            ' deletion. On an empty table Position is -1 and Rows(-1) throws.
+            ' Position indexes the rows the form shows, not Rows, which also holds rows deleted but
+            ' not yet saved. On an empty table Position is -1 and there is no structure to show.
             xRowCount = .BindingContext(.objds_pKa, "Name").Position
+            If xRowCount < 0 Then Exit Sub
 
             ' For a row without a structure, the old image is disposed before its reference is
             ' dropped, releasing its GDI+ resources at once instead of at collection.
-            If Not IsDBNull(.objds_pKa.Tables("Name").Rows(xRowCount).Item("StructureCompound")) Then
+            If Not IsDBNull(.NameRowAt(.objds_pKa, xRowCount).Item("StructureCompound")) Then
 
-                byteBLOB = .objds_pKa.Tables("Name").Rows(xRowCount).Item("StructureCompound")
+                byteBLOB = .NameRowAt(.objds_pKa, xRowCount).Item("StructureCompound")
             Else
                 If Not .picStructure.Image Is Nothing Then
                     .picStructure.Image.Dispose()
@@ -893,7 +895,7 @@ Partial Public Class DataControl
             End If
 
             Dim xrow As DataRow
-            xrow = .objds_pKa.Tables("Name").Rows(xRowCount)
+            xrow = .NameRowAt(.objds_pKa, xRowCount)
             If Not xrow.IsNull("StructureCompound") Then
                 Dim stmBLOBData As New MemoryStream(byteBLOB)
                 .picStructure.Image = DBHelper.ImageFromBlob(byteBLOB)
@@ -976,23 +978,22 @@ Partial Public Class DataControl
             Dim blob As Byte()
             Dim xRowCount As Integer
             xRowCount = .BindingContext(.objds_pKa, "Name").Position
-            ' Uses the same Position-to-Rows index as cmdCompoundStructure_Click. A record whose
-            ' StructureCompound is DBNull fails at this assignment, before the save dialog opens,
-            ' and nothing here catches the exception.
-            blob = .objds_pKa.Tables("Name").Rows(xRowCount).Item("StructureCompound")
+            ' Reads the same row as cmdCompoundStructure_Click. With no record, or one whose
+            ' StructureCompound is DBNull, there are no bytes to write and no save dialog opens.
+            If xRowCount < 0 OrElse IsDBNull(.NameRowAt(.objds_pKa, xRowCount).Item("StructureCompound")) Then Exit Sub
+            blob = .NameRowAt(.objds_pKa, xRowCount).Item("StructureCompound")
 
             If .sfdSaveFile.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             Dim sFileName As String
             sFileName = .sfdSaveFile.FileName
-            Dim f As FileStream
 
             ' FileMode.Create truncates an existing file. The bytes are written exactly as stored,
-            ' so the file has whatever image format the row holds.
-            f = New FileStream(sFileName, FileMode.Create, FileAccess.Write)
-
-            f.Write(blob, 0, blob.Length)
-            f.Close()
+            ' so the file has whatever image format the row holds. The file is closed even when
+            ' the write fails.
+            Using f As New FileStream(sFileName, FileMode.Create, FileAccess.Write)
+                f.Write(blob, 0, blob.Length)
+            End Using
 
         End With
     End Sub
@@ -1070,25 +1071,31 @@ Partial Public Class DataControl
             ' empty file gives an empty array.
             ReDim b(CInt(f.Length - 1))
             Dim stmBLOBData As New MemoryStream(b)
+            ' A file that does not decode as a picture, an empty one among them, is reported, and
+            ' both streams are closed either way.
+            Try
+                f.Read(b, 0, CInt(f.Length))
+                stmBLOBData.Write(b, 0, CInt(f.Length))
 
-            f.Read(b, 0, CInt(f.Length))
-            stmBLOBData.Write(b, 0, CInt(f.Length))
+                ' Only picStructure is set; nothing in this method stores the bytes in the current
+                ' row.
+                picStructure.Image = DBHelper.ImageFromBlob(b)
+                Dim m_img As Image = DBHelper.ImageFromBlob(b)
+                Dim d_graph As Graphics
 
-            ' Only picStructure is set; nothing in this method stores the bytes in the current
-            ' row.
-            picStructure.Image = DBHelper.ImageFromBlob(b)
-            Dim m_img As Image = DBHelper.ImageFromBlob(b)
-            Dim d_graph As Graphics
+                ' Drawing through CreateGraphics is not kept; the next repaint of the form paints
+                ' over it.
+                d_graph = Me.CreateGraphics
+                d_graph.DrawImage(m_img, 0, 0)
 
-            ' Drawing through CreateGraphics is not kept; the next repaint of the form paints over
-            ' it.
-            d_graph = Me.CreateGraphics
-            d_graph.DrawImage(m_img, 0, 0)
-
-            d_graph.Dispose()
-            m_img.Dispose()
-            stmBLOBData.Close()
-            f.Close()
+                d_graph.Dispose()
+                m_img.Dispose()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            Finally
+                stmBLOBData.Close()
+                f.Close()
+            End Try
 
         End With
     End Sub

@@ -126,6 +126,8 @@ Partial Public Class DataControl
 
     Private Sub mnEditPasteBitmap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
+            ' As with a metafile, nothing is pasted unless the clipboard holds the format.
+            If Not Clipboard.GetDataObject().GetDataPresent(DataFormats.Bitmap) Then Exit Sub
             DirectCast(System.Windows.Forms.Form.ActiveForm.ActiveControl, PictureBox).Image = _
                                 CType(Clipboard.GetDataObject().GetData(DataFormats.Bitmap), Image)
             Draw_pKaListBox(True, Me.ActiveControl)
@@ -142,18 +144,22 @@ Partial Public Class DataControl
             ' is present.
             If StructureEditable Then
                 If ClipboardAPI.OpenClipboard(Me.Handle) Then
-                    If (ClipboardAPI.IsClipboardFormatAvailable(14)) Then
-                        Dim hMeta As IntPtr
-                        hMeta = ClipboardAPI.GetClipboardData(14)
-                        ' With True as the second argument, the Metafile deletes the handle when
-                        ' it is disposed.
-                        Dim objMetafile As New Imaging.Metafile(hMeta, True)
-                        DirectCast(System.Windows.Forms.Form.ActiveForm.ActiveControl, PictureBox).Image = _
-                            objMetafile
+                    ' The clipboard is closed again whatever happens once it is open.
+                    Try
+                        If (ClipboardAPI.IsClipboardFormatAvailable(14)) Then
+                            Dim hMeta As IntPtr
+                            hMeta = ClipboardAPI.GetClipboardData(14)
+                            ' The clipboard owns hMeta: the Metafile gets a copy, which it deletes
+                            ' when it is disposed (True as the second argument).
+                            Dim objMetafile As New Imaging.Metafile(DBHelper.CopyEnhMetaFile(hMeta, Nothing), True)
+                            DirectCast(System.Windows.Forms.Form.ActiveForm.ActiveControl, PictureBox).Image = _
+                                objMetafile
+                            Draw_pKaListBox(True, Me.ActiveControl)
+                            blDataChanged = True
+                        End If
+                    Finally
                         ClipboardAPI.CloseClipboard()
-                        Draw_pKaListBox(True, Me.ActiveControl)
-                        blDataChanged = True
-                    End If
+                    End Try
                 End If
             End If
         Catch
@@ -399,6 +405,7 @@ Partial Public Class DataControl
             'remove the highlighted border
             g.Clear(Me.BackColor)
         End If
+        g.Dispose()
 
     End Sub
 
@@ -435,9 +442,9 @@ Partial Public Class DataControl
             'When the current record is restored a different popDatarow assignment is required
             intCurRowNumber = .BindingContext(dsTempDataSet, "Name").Position
             If RestoreCurrentRecord Then
-                CurrentDataRow = dsTempDataSet.Tables("Name").Rows(intCurRowNumber)
+                CurrentDataRow = .NameRowAt(dsTempDataSet, intCurRowNumber)
             Else
-                CurrentDataRow = dsTempDataSet.Tables("Name").Rows(intCurRowNumber)
+                CurrentDataRow = .NameRowAt(dsTempDataSet, intCurRowNumber)
             End If
 
             Try
@@ -456,7 +463,9 @@ Partial Public Class DataControl
                 End If
 
             Catch
-                ' Error number 5 is ignored without a message; any other error is shown.
+                ' The box is emptied rather than left showing another record's picture. Error
+                ' number 5 is ignored without a message; any other error is shown.
+                ClearPictureBox(StrPictureBox)
                 If Err.Number <> 5 Then
                     MsgBox("DisplayStructure Routine, Error: " & Err.Number & " " & Err.Description)
                 End If
@@ -579,8 +588,8 @@ Partial Public Class DataControl
                 If Me.ActiveControl.GetType.ToString = "System.Windows.Forms.PictureBox" Then
                     DirectCast(Me.ActiveControl, PictureBox).Image = Nothing
                     ' The column name comes from ReturnPictureBoxFieldName; only the three
-                    ' structure boxes map to a column.
-                    objds_pKa.Name.Rows(intRowPosition) _
+                    ' structure boxes map to a column. With no record there is no row to empty.
+                    If intRowPosition >= 0 Then NameRowAt(objds_pKa, intRowPosition) _
                             ((ReturnPictureBoxFieldName(DirectCast(Me.ActiveControl, PictureBox)))) = DBNull.Value
                 End If
             End If
@@ -622,9 +631,8 @@ Partial Public Class DataControl
         ' Obtain the Name_ID number of the current record
         ' ==============
         With Me
-            ' The binding position is used as an index into Rows; the two agree only while the
-            ' bound view is neither sorted nor filtered.
-            NameID = CType(CType(.objds_pKa.Name.Rows(intCurrentRow)("Name_ID"), String), Int32)
+            ' The binding position indexes the rows the form shows.
+            NameID = CType(CType(.NameRowAt(.objds_pKa, intCurrentRow)("Name_ID"), String), Int32)
 
             'Find current record in DsSaved1 DataSet
             rowFind = .DsSaved1.Name.Rows.Find(NameID)
@@ -677,7 +685,11 @@ Partial Public Class DataControl
                      " ORDER BY pKa_No"
         command2pKas = New OleDbCommand(strSQLCommand, OleDbConnection3)
 
-        dsFilter = FilterDataSet(commandNames, command2pKas)
+        ' After a failed query FilterDataSet has shown its message and returns Nothing; the last
+        ' find results stay.
+        Dim dsFound As DataSet = FilterDataSet(commandNames, command2pKas)
+        If dsFound Is Nothing Then Exit Sub
+        dsFilter = dsFound
 
         If dsFilter.Name.Rows.Count > 0 Then
             'fix for not clearing all grids instead only lst_pKaNumber

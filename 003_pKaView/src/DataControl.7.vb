@@ -539,20 +539,26 @@ Public Class DBHelper
         ' GetObjectType codes: 7 is OBJ_BITMAP, 9 is OBJ_METAFILE and 13 is OBJ_ENHMETAFILE.
         Select Case pictureType 'value returns by PictureType
             Case 7
-                Return Image.FromHbitmap(hImage)
+                ' FromHbitmap copies the bitmap, so the picture object can be released.
+                Dim bmp As Image = Image.FromHbitmap(hImage)
+                Marshal.Release(hPtr)
+                Return bmp
             Case 9
                 ' The old-format metafile is rebuilt from the blob bytes, not from hImage.
+                Marshal.Release(hPtr)
                 Return MetafileFromWMFBlob(blobBytes)
 
             Case 13
 
-                ' False leaves the handle owned by the picture object rather than by the Metafile.
-                Dim mf As New System.Drawing.Imaging.Metafile(hImage, False)
+                ' The picture object destroys hImage when it is released: the Metafile gets a copy,
+                ' which it deletes when it is disposed.
+                Dim mf As New System.Drawing.Imaging.Metafile(CopyEnhMetaFile(hImage, Nothing), True)
                 Marshal.Release(hPtr)
                 Return mf
 
         End Select
         ' Any other picture type, such as an icon, yields Nothing, so callers must allow for it.
+        Marshal.Release(hPtr)
         Return Nothing
     End Function
 End Class

@@ -81,8 +81,8 @@ Partial Public Class DataControl
         ' Showing a record is no change to it.
         blDataChanged = False
 
-        ' DisplayStructure indexes Rows(Position); a row just added is not in Rows yet.
-        If Position >= 0 AndAlso Position < objds_pKa.Name.Rows.Count Then
+        ' With no records there is no row at Position for DisplayStructure to read.
+        If Count > 0 Then
             DisplayStructure(picStructure, "StructureCompound", objds_pKa)
             DisplayStructure(picAcidStructure, "StructureAcid", objds_pKa)
             DisplayStructure(picBaseStructure, "StructureBase", objds_pKa)
@@ -92,6 +92,14 @@ Partial Public Class DataControl
             ClearPictureBox(picBaseStructure)
         End If
     End Sub
+
+    ''' <summary>
+    ''' The Name row that the form shows at Position. Rows(Position) is another row once a row
+    ''' before it is deleted and not yet saved.
+    ''' </summary>
+    Private Function NameRowAt(ByVal Data As DataSet, ByVal Position As Integer) As DataRow
+        Return CType(CType(BindingContext(Data, "Name"), CurrencyManager).List(Position), DataRowView).Row
+    End Function
 
     ''' <summary>
     ''' Ends the current edits, puts the unbound values into the current Name row, and saves the
@@ -188,7 +196,7 @@ Partial Public Class DataControl
     ''' </summary>
     Private Sub RestoreCurrentValue(ByVal FieldName As String, ByVal RestoredTextBox As TextBox, ByVal Position As Integer, ByVal RestoredData As DataSet, ByVal IsValueSuppliedBy As Boolean)
         Dim Value As Object = RestoredData.Tables("Name").Rows(0)(FieldName)
-        objds_pKa.Name.Rows(Position)(FieldName) = Value
+        NameRowAt(objds_pKa, Position)(FieldName) = Value
         If IsDBNull(Value) Then
             RestoredTextBox.Text = ""
         ElseIf IsValueSuppliedBy Then

@@ -66,6 +66,20 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub AfterAFailedDeleteTheNextCompoundShowsItsOwnStructures()
+        Using Session As New Session()
+            Dim Form As DataControl = Session.Form
+            Session.Execute("ALTER TABLE pKa RENAME TO pKa_gone")
+            Session.Click(Form.cmdEdit)
+            Session.Click(Form.cmdNavNext)
+            Session.Click(Form.cmdDelete, DialogResult.Yes)
+            Assert.StartsWith("Update Error: ", Session.Messages(1))
+            Assert.Equal("phenol", Form.txtCompoundAlphaName.Text)
+            Assert.Null(Form.picAcidStructure.Image)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CancelAndCancelAllDropTheChanges()
         Using Session As New Session()
             Dim Form As DataControl = Session.Form

@@ -30,4 +30,19 @@ Public Class FindTests
             Assert.Equal("1 of 3", Session.Form.lblNavLocation.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub FindOnAFailingDatabaseShowsTheErrorAndKeepsTheLastList()
+        Using Session As New Session()
+            Dim Form As DataControl = Session.Form
+            Form.txtFindName.Text = "acid"
+            Session.Click(Form.cmdFilter)
+            Session.Execute("ALTER TABLE pKa RENAME TO pKa_gone")
+            Session.Click(Form.cmdFilter, DialogResult.OK)
+            Assert.StartsWith("pKaView: SQLite error", Assert.Single(Session.Messages))
+            Assert.Equal("Find List: 2 items found.", Form.lblFindList.Text)
+            Session.Click(Form.cmdShowGrids)
+            Assert.True(Form.grdFilter.Visible)
+        End Using
+    End Sub
 End Class

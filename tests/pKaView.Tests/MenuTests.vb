@@ -24,12 +24,18 @@ Public Class MenuTests
         Using Session As New Session()
             Dim Form As DataControl = Session.Form
             Session.Click(Form.cmdEdit)
-            Form.picStructure.Focus()
-            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            Dim PressDelete As Action = Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
                 .Invoke(Form, New Object() {New KeyEventArgs(Keys.Delete)})
+            Form.picStructure.Focus()
+            PressDelete()
             Assert.Null(Form.picStructure.Image)
             Session.Click(Form.cmdUpdate)
             Assert.True(IsDBNull(Session.Value("SELECT StructureCompound FROM Name WHERE Name_ID = 1")))
+
+            Session.Click(Form.cmdAdd)
+            Form.picStructure.Focus()
+            PressDelete()
+            Assert.Null(Form.picStructure.Image)
         End Using
     End Sub
 

@@ -77,7 +77,12 @@ Public NotInheritable Class Session
                     If Open.Modal Then
                         Dim Text As Reflection.FieldInfo = Open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                         Messages.Add(Open.Text & ": " & If(Text Is Nothing, "", CStr(Text.GetValue(Open))))
-                        Open.DialogResult = Result
+                        If Result = DialogResult.OK AndAlso Open.AcceptButton IsNot Nothing Then
+                            ' A file dialog takes the file name that it shows.
+                            Open.AcceptButton.PerformClick()
+                        Else
+                            Open.DialogResult = Result
+                        End If
                     End If
                 Next
             End Sub
