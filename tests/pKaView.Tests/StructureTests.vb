@@ -35,7 +35,7 @@ Public Class StructureTests
     Public Sub ReadingAFileThatIsNoPictureSaysSo()
         Using Session As New Session()
             Dim Form As DataControl = Session.Form
-            Dim Empty As String = Path.Combine(Session.Folder, "empty.png")
+            Dim Empty As String = Path.Combine(Session.Folder, "empty.skc")
             File.WriteAllBytes(Empty, New Byte() {})
             Form.cmdReadFile.Visible = True
             Form.ofdOpenFile.FileName = Empty
