@@ -537,28 +537,27 @@ Public Class DBHelper
         iPictureObj.get_Handle(hImage)
         Dim pictureType As Integer = GetObjectType(hImage)
         ' GetObjectType codes: 7 is OBJ_BITMAP, 9 is OBJ_METAFILE and 13 is OBJ_ENHMETAFILE.
-        Select Case pictureType 'value returns by PictureType
-            Case 7
-                ' FromHbitmap copies the bitmap, so the picture object can be released.
-                Dim bmp As Image = Image.FromHbitmap(hImage)
-                Marshal.Release(hPtr)
-                Return bmp
-            Case 9
-                ' The old-format metafile is rebuilt from the blob bytes, not from hImage.
-                Marshal.Release(hPtr)
-                Return MetafileFromWMFBlob(blobBytes)
+        ' Each result is a copy, so the picture object is released whatever the type.
+        Try
+            Select Case pictureType 'value returns by PictureType
+                Case 7
+                    Return Image.FromHbitmap(hImage)
+                Case 9
+                    ' The old-format metafile is rebuilt from the blob bytes, not from hImage.
+                    Return MetafileFromWMFBlob(blobBytes)
 
-            Case 13
+                Case 13
 
-                ' The picture object destroys hImage when it is released: the Metafile gets a copy,
-                ' which it deletes when it is disposed.
-                Dim mf As New System.Drawing.Imaging.Metafile(CopyEnhMetaFile(hImage, Nothing), True)
-                Marshal.Release(hPtr)
-                Return mf
+                    ' The picture object destroys hImage when it is released: the Metafile gets a
+                    ' copy, which it deletes when it is disposed.
+                    Dim mf As New System.Drawing.Imaging.Metafile(CopyEnhMetaFile(hImage, Nothing), True)
+                    Return mf
 
-        End Select
+            End Select
+        Finally
+            Marshal.Release(hPtr)
+        End Try
         ' Any other picture type, such as an icon, yields Nothing, so callers must allow for it.
-        Marshal.Release(hPtr)
         Return Nothing
     End Function
 End Class
