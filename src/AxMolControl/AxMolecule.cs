@@ -942,7 +942,7 @@ namespace AxMolControl {
                 this.eventMulticaster = new AxMoleculeEventMulticaster(this);
                 this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(MolControl.__Molecule));
             }
-            catch (System.Exception e) {
+            catch (System.Exception) {
             }
         }
 
@@ -954,7 +954,7 @@ namespace AxMolControl {
             try {
                 this.cookie.Disconnect();
             }
-            catch (System.Exception e) {
+            catch (System.Exception) {
             }
         }
 
@@ -967,7 +967,7 @@ namespace AxMolControl {
             try {
                 this.ocx = ((MolControl._Molecule)(this.GetOcx()));
             }
-            catch (System.Exception e) {
+            catch (System.Exception) {
             }
         }
 

@@ -8,7 +8,7 @@ namespace MolControl
     /// goes to the registered component.
     /// </summary>
     [ClassInterface(ClassInterfaceType.None)]
-    [TypeLibType(0x20)]
+    [TypeLibType(TypeLibTypeFlags.FControl)]
     [Guid("4A73A56F-BE20-11D3-8317-93257A679D48")]
     [ComSourceInterfaces("MolControl.__Molecule\0\0")]
     [ComImport]
@@ -136,7 +136,7 @@ namespace MolControl
     }
 
     [ComImport]
-    [InterfaceType(2)]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("A73819E9-0024-437F-9145-A0349B85921D")]
     [TypeLibType(0x1090)]
     public interface __Molecule

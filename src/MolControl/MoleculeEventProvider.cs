@@ -81,7 +81,6 @@ namespace MolControl
 								Marshal.ReleaseComObject(m_ConnectionPoint);
 								m_ConnectionPoint = null;
 								m_aEventSinkHelpers = null;
-								break;
 							}
 							break;
 						}
@@ -142,7 +141,6 @@ namespace MolControl
 								Marshal.ReleaseComObject(m_ConnectionPoint);
 								m_ConnectionPoint = null;
 								m_aEventSinkHelpers = null;
-								break;
 							}
 							break;
 						}

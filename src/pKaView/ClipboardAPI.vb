@@ -30,7 +30,7 @@ End Class
 ''' </summary>
 Public Class ClipboardMetafileHelper
 
-    Private Const CF_ENHMETAFILE As Integer = 14
+    Friend Const CF_ENHMETAFILE As Integer = 14
 
     <DllImport("user32.dll")> _
     Private Shared Function EmptyClipboard() As Boolean

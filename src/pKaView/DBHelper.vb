@@ -170,14 +170,13 @@ Public Class DBHelper
 
 
     Private Shared Function MetafileFromWMFBlob(ByVal blobBytes() As Byte) As System.Drawing.Imaging.Metafile
-        Dim hmf As IntPtr
         Dim rawSize As Integer
         Dim rawDataPtr As IntPtr
         Dim rawDataPtr2 As IntPtr
-        Dim blobPtr As IntPtr
+        Dim hEMF As IntPtr
         Dim header As APMHEADER
         Dim hDC As IntPtr
-        Dim png As METAFILEPICT
+        Dim mfp As METAFILEPICT
 
         ' The first 8 bytes of the stored blob are not part of the metafile and are not copied. A
         ' blob shorter than 8 bytes makes rawSize negative.
@@ -186,30 +185,26 @@ Public Class DBHelper
         Marshal.Copy(blobBytes, 8, rawDataPtr, rawSize)
         ' The copied bytes begin with the header laid out by APMHEADER; only its bounding box and
         ' wInch are used, to size the picture.
-        Dim oTestHeader As Object = Marshal.PtrToStructure(rawDataPtr, GetType(APMHEADER))
-        Dim oTestHeader2 As APMHEADER = Nothing
-        Dim oRealHeader As APMHEADER
-        If Not oTestHeader Is Nothing Then oRealHeader = CType(oTestHeader, APMHEADER) Else oRealHeader = oTestHeader2
-        header = oRealHeader
+        header = CType(Marshal.PtrToStructure(rawDataPtr, GetType(APMHEADER)), APMHEADER)
         ' Skips the 22-byte placeable header so SetWinMetaFileBits receives only the metafile
         ' records; the rawSize - 22 below must stay in step with this offset.
         rawDataPtr2 = New IntPtr(rawDataPtr.ToInt32 + 22)
         hDC = GetDC(IntPtr.Zero)
-        png.mm = MM_ANISOTROPIC
+        mfp.mm = MM_ANISOTROPIC
         ' Converts logical units to HIMETRIC (hundredths of a millimetre, 2540 per inch), which
         ' METAFILEPICT expects with MM_ANISOTROPIC. Example: bboxRight 2880 with wInch 1440 is 2
         ' inches, giving xExt 5080. A wInch of 0 makes the quotient infinite and CInt throws
         ' OverflowException.
-        png.xExt = CInt(((2540 * header.bboxRight)) / header.wInch)
-        png.yExt = CInt(((2540 * header.bboxBottom)) / header.wInch)
+        mfp.xExt = CInt(((2540 * header.bboxRight)) / header.wInch)
+        mfp.yExt = CInt(((2540 * header.bboxBottom)) / header.wInch)
 
         ' Builds an enhanced metafile from the old-format bits, with hDC as the reference device.
         ' The result is a separate GDI object, so the copied buffer can be freed right after.
-        blobPtr = SetWinMetaFileBits(rawSize - 22, rawDataPtr2, hDC, png)
+        hEMF = SetWinMetaFileBits(rawSize - 22, rawDataPtr2, hDC, mfp)
         ReleaseDC(IntPtr.Zero, hDC)
         Marshal.FreeCoTaskMem(rawDataPtr)
         ' True gives ownership of the handle to the Metafile, which deletes it when disposed.
-        Return New System.Drawing.Imaging.Metafile(blobPtr, True)
+        Return New System.Drawing.Imaging.Metafile(hEMF, True)
     End Function
     '-----------------------------------------------------------------------------------
     ' PUBLIC INTERFACE METHODS

@@ -476,7 +476,6 @@ Partial Public Class DataControl
 
     Private Sub cmdUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles cmdUpdate.Click
-        Dim Count As Integer
         Try
 
             ' Here update row with new pKa values for pKa table row
@@ -507,8 +506,6 @@ Partial Public Class DataControl
         ' This runs on both branches, and EnableAdd_NavButtonsMenus itself sets AddMode to False,
         ' so AddMode ends False even after a cancelled update.
         EnableAdd_NavButtonsMenus()
-
-        Count = objds_pKa.Tables("Name").Rows.Count - 1
 
     End Sub
 #End Region 'cmdUpdate_Click
@@ -897,7 +894,6 @@ Partial Public Class DataControl
             Dim xrow As DataRow
             xrow = .NameRowAt(.objds_pKa, xRowCount)
             If Not xrow.IsNull("StructureCompound") Then
-                Dim stmBLOBData As New MemoryStream(byteBLOB)
                 .picStructure.Image = DBHelper.ImageFromBlob(byteBLOB)
             End If
         End With
@@ -936,9 +932,8 @@ Partial Public Class DataControl
             BindingContext(objds_pKa, "Name.rlnName_pKa").AddNew()
             Dim currentposition As Integer = BindingContext(objds_pKa, "pKa").Position
             ' Count already includes the row AddNew just created, so a compound with two pKa rows
-            ' gets 3 for the new one. Count is turned to text and converted back to Integer on the
-            ' way.
-            Dim pKa_New_No As Integer = BindingContext(objds_pKa, "Name.rlnName_pKa").Count.ToString()
+            ' gets 3 for the new one.
+            Dim pKa_New_No As Integer = BindingContext(objds_pKa, "Name.rlnName_pKa").Count
 
             ' Current is an Object, so this call is late-bound and compiles only with Option
             ' Strict Off.
@@ -1017,7 +1012,7 @@ Partial Public Class DataControl
 
     Private Sub cmdDelete_pKavalue_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles cmdDelete_pKavalue.Click
-        Dim pKaCount As Integer = BindingContext(objds_pKa, "Name.rlnName_pKa").Count.ToString()
+        Dim pKaCount As Integer = BindingContext(objds_pKa, "Name.rlnName_pKa").Count
 
         If pKaCount > 0 Then
 

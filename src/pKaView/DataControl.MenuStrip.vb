@@ -44,17 +44,14 @@ Partial Public Class DataControl
             Dim imf1 As System.Drawing.Imaging.Metafile
             Dim CopiedText As String
             Dim ComboText As String
-            Dim blAnswer As Boolean
             ' Types are matched by exact full name, so a subclass of PictureBox, TextBox or
             ' ComboBox is ignored.
             If Me.ActiveControl.GetType.ToString = "System.Windows.Forms.PictureBox" Then
-                blAnswer = CType(Me.ActiveControl, PictureBox).Image.GetType.Name = "Bitmap"
-                If blAnswer Then
+                If CType(Me.ActiveControl, PictureBox).Image.GetType.Name = "Bitmap" Then
                     ' True keeps the data on the clipboard after the application exits.
                     Clipboard.SetDataObject(CType(Me.ActiveControl, PictureBox).Image, True)
                 Else
-                    blAnswer = CType(Me.ActiveControl, PictureBox).Image.GetType.Name = "Metafile"
-                    If blAnswer Then
+                    If CType(Me.ActiveControl, PictureBox).Image.GetType.Name = "Metafile" Then
                         imf1 = CType(CType(Me.ActiveControl, PictureBox).Image, System.Drawing.Imaging.Metafile)
                         ' The helper receives a clone, not the image the PictureBox is showing.
                         imf = CType(imf1.Clone, System.Drawing.Imaging.Metafile)
@@ -64,16 +61,14 @@ Partial Public Class DataControl
             ElseIf Me.ActiveControl.GetType.ToString = "System.Windows.Forms.TextBox" Then
                 CopiedText = CType(Me.ActiveControl, TextBox).SelectedText
                 ' With nothing selected, the whole text is copied.
-                blAnswer = CopiedText = ""
-                If blAnswer Then
+                If CopiedText = "" Then
                     Clipboard.SetDataObject(CType(Me.ActiveControl, TextBox).Text, True)
                 Else
                     Clipboard.SetDataObject(CopiedText, True)
                 End If
             ElseIf Me.ActiveControl.GetType.ToString = "System.Windows.Forms.ComboBox" Then
                 ComboText = CType(Me.ActiveControl, ComboBox).SelectedText
-                blAnswer = ComboText = ""
-                If blAnswer Then
+                If ComboText = "" Then
                     Clipboard.SetDataObject(CType(Me.ActiveControl, ComboBox).Text, True)
                 Else
                     Clipboard.SetDataObject(ComboText, True)
@@ -88,50 +83,36 @@ Partial Public Class DataControl
 
     Private Sub mnsEditPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnsEditPaste.Click
         Try
-            Dim idata As System.Windows.Forms.IDataObject
-            Dim iDataFormat As System.Windows.Forms.IDataObject
-            Dim emf As System.Drawing.Imaging.Metafile
-            Dim blAnswer As Boolean
             ' Pasted text replaces only the selection, or goes in at the caret when nothing is
             ' selected.
-            blAnswer = Me.ActiveControl.GetType.ToString = "System.Windows.Forms.TextBox"
-            If blAnswer Then
-                idata = Clipboard.GetDataObject()
-                CType(Me.ActiveControl, TextBox).SelectedText = idata.GetData(DataFormats.Text)
+            If Me.ActiveControl.GetType.ToString = "System.Windows.Forms.TextBox" Then
+                CType(Me.ActiveControl, TextBox).SelectedText = Clipboard.GetDataObject().GetData(DataFormats.Text)
             Else
-                blAnswer = Me.ActiveControl.GetType.ToString = "System.Windows.Forms.ComboBox"
-                If blAnswer Then
-                    iDataFormat = Clipboard.GetDataObject()
-                    CType(Me.ActiveControl, ComboBox).SelectedText = iDataFormat.GetData(DataFormats.Text)
+                If Me.ActiveControl.GetType.ToString = "System.Windows.Forms.ComboBox" Then
+                    CType(Me.ActiveControl, ComboBox).SelectedText = Clipboard.GetDataObject().GetData(DataFormats.Text)
                 Else
-                    blAnswer = Me.ActiveControl.GetType.ToString = "System.Windows.Forms.PictureBox"
-                    If blAnswer Then 'paste picture to picture box
+                    If Me.ActiveControl.GetType.ToString = "System.Windows.Forms.PictureBox" Then 'paste picture to picture box
                         ' Formats are tried in order: bitmap, then enhanced metafile, then
                         ' old-style metafile picture. The first one present wins.
-                        blAnswer = Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap)
-                        If blAnswer Then 'if present in clipboard, since all netwware formats can be pasted as bitmap
+                        If Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then 'if present in clipboard, since all netwware formats can be pasted as bitmap
                             CType(Form.ActiveForm.ActiveControl, PictureBox).Image = CType(Clipboard.GetDataObject.GetData(DataFormats.Bitmap), System.Drawing.Image)
                             blDataChanged = True
                             Draw_pKaListBox(True, Me.ActiveControl)
                         Else
-                            blAnswer = Clipboard.GetDataObject.GetDataPresent(DataFormats.EnhancedMetafile)
-                            If blAnswer Then
+                            If Clipboard.GetDataObject.GetDataPresent(DataFormats.EnhancedMetafile) Then
                                 Try
                                     ' An enhanced metafile is pasted only when StructureEditable
                                     ' is set. Otherwise nothing changes and no message is shown.
-                                    blAnswer = StructureEditable
-                                    If blAnswer Then
+                                    If StructureEditable Then
                                         blDataChanged = True
-                                        emf = CType(ClipboardMetafileHelper.GetEnhMetaFileFromClipboard(CType(Me.ActiveControl, PictureBox).Handle), Imaging.Metafile)
-                                        CType(Me.ActiveControl, PictureBox).Image = emf
+                                        CType(Me.ActiveControl, PictureBox).Image = ClipboardMetafileHelper.GetEnhMetaFileFromClipboard(CType(Me.ActiveControl, PictureBox).Handle)
                                         Draw_pKaListBox(True, Me.ActiveControl)
                                     End If
                                 Catch
                                     MsgBox(Err.Description & vbCrLf & "The current clipboard object cannot be pasted as a Metafile.")
                                 End Try
                             Else
-                                blAnswer = Clipboard.GetDataObject.GetDataPresent(DataFormats.MetafilePict)
-                                If blAnswer Then
+                                If Clipboard.GetDataObject.GetDataPresent(DataFormats.MetafilePict) Then
                                     CType(Form.ActiveForm.ActiveControl, PictureBox).Image = CType(Clipboard.GetDataObject.GetData(DataFormats.MetafilePict, True), System.Drawing.Imaging.Metafile)
                                 Else
                                     MsgBox("No picture data found in clipboard!")
@@ -145,7 +126,6 @@ Partial Public Class DataControl
             End If
 
 
-            Exit Sub
         Catch
             MsgBox(Form.ActiveForm.ActiveControl.Name & " " & Err.Description)
         End Try
@@ -230,10 +210,8 @@ Partial Public Class DataControl
                 Draw_pKaListBox(True, Me.ActiveControl)
             End If
 
-            Dim ncols As Integer
-            ncols = CType(Me.BindingContext(Me.objds_pKa, "Name.rlnName_pKa").Count, String)
             Dim counter As Integer
-            counter = CType(ncols, Integer)
+            counter = Me.BindingContext(Me.objds_pKa, "Name.rlnName_pKa").Count
             If counter > 0 Then
                 ' Removes from the last row down, so each removal leaves the indices still to be
                 ' visited unchanged.
@@ -244,8 +222,7 @@ Partial Public Class DataControl
                 Next
             End If
 
-            ncols = CType(Me.BindingContext(ds, "Name.rlnName_pKa").Count, String)
-            counter = CType(ncols, Integer)
+            counter = Me.BindingContext(ds, "Name.rlnName_pKa").Count
             Dim rowCounter As Integer
             If counter > 0 Then
                 For rowCounter = 1 To counter

@@ -146,9 +146,9 @@ Partial Public Class DataControl
                 If ClipboardAPI.OpenClipboard(Me.Handle) Then
                     ' The clipboard is closed again whatever happens once it is open.
                     Try
-                        If (ClipboardAPI.IsClipboardFormatAvailable(14)) Then
+                        If (ClipboardAPI.IsClipboardFormatAvailable(ClipboardMetafileHelper.CF_ENHMETAFILE)) Then
                             Dim hMeta As IntPtr
-                            hMeta = ClipboardAPI.GetClipboardData(14)
+                            hMeta = ClipboardAPI.GetClipboardData(ClipboardMetafileHelper.CF_ENHMETAFILE)
                             ' The clipboard owns hMeta: the Metafile gets a copy, which it deletes
                             ' when it is disposed (True as the second argument).
                             Dim objMetafile As New Imaging.Metafile(DBHelper.CopyEnhMetaFile(hMeta, Nothing), True)
@@ -181,7 +181,6 @@ Partial Public Class DataControl
         Dim command As OleDbCommand
         Dim command2 As OleDbCommand
         Dim dsTempData As DataSet
-        Dim intNumOfRowsTempGrid As Integer
         Dim intNumOfRowspKaTempGrid As Integer
         Dim drFoundSavedDSRecord As DataRow
         Dim intRowNumber As Integer
@@ -246,9 +245,7 @@ Partial Public Class DataControl
             'clear the rows in relation objds_pKa("Name.rlnName_pKa")
             '***************************************************************
             'get number of rows in relation pKa relating objds_pKa to number
-            intNumOfRowsTempGrid = Me.BindingContext(objds_pKa, "Name.rlnName_pKa").Count
-            ' Converting the count to a string and back yields the same number.
-            intNumOfRowspKaTempGrid = CType(intNumOfRowsTempGrid.ToString, Int32)
+            intNumOfRowspKaTempGrid = Me.BindingContext(objds_pKa, "Name.rlnName_pKa").Count
 
             'delete all of the rows in objds_pKa relation
             If intNumOfRowspKaTempGrid > 0 Then
@@ -262,10 +259,8 @@ Partial Public Class DataControl
             'copy the rows from dsTempData(pKa) to objds_pKa(pKa)
             '------------------------------------------------------
             'get number of rows in relation pKa relating dsTempData to number
-            intNumOfRowsTempGrid = Me.BindingContext(dsTempData, "Name.rlnName_pKa").Count
-
             'Finds number of records that need to be copied
-            intNumOfRowspKaTempGrid = CType(intNumOfRowsTempGrid.ToString, Int32)
+            intNumOfRowspKaTempGrid = Me.BindingContext(dsTempData, "Name.rlnName_pKa").Count
 
             If intNumOfRowspKaTempGrid > 0 Then
 
@@ -632,7 +627,7 @@ Partial Public Class DataControl
         ' ==============
         With Me
             ' The binding position indexes the rows the form shows.
-            NameID = CType(CType(.NameRowAt(.objds_pKa, intCurrentRow)("Name_ID"), String), Int32)
+            NameID = CType(.NameRowAt(.objds_pKa, intCurrentRow)("Name_ID"), Int32)
 
             'Find current record in DsSaved1 DataSet
             rowFind = .DsSaved1.Name.Rows.Find(NameID)
