@@ -30,7 +30,7 @@ End Class
 ''' </summary>
 Public Class ClipboardMetafileHelper
 
-    Friend Const CF_ENHMETAFILE As Integer = 14
+    Private Const CF_ENHMETAFILE As Integer = 14
 
     <DllImport("user32.dll")> _
     Private Shared Function EmptyClipboard() As Boolean
@@ -66,11 +66,15 @@ Public Class ClipboardMetafileHelper
     Public Shared Function GetEnhMetaFileFromClipboard(ByVal hWnd As IntPtr) As Metafile
         Dim mf As Metafile = Nothing
         If ClipboardAPI.OpenClipboard(hWnd) Then
-            If ClipboardAPI.IsClipboardFormatAvailable(CF_ENHMETAFILE) Then
-                Dim hEMF As IntPtr = DBHelper.CopyEnhMetaFile(ClipboardAPI.GetClipboardData(CF_ENHMETAFILE), Nothing)
-                mf = New Metafile(hEMF, True)
-            End If
-            ClipboardAPI.CloseClipboard()
+            ' The clipboard is closed again whatever happens once it is open.
+            Try
+                If ClipboardAPI.IsClipboardFormatAvailable(CF_ENHMETAFILE) Then
+                    Dim hEMF As IntPtr = DBHelper.CopyEnhMetaFile(ClipboardAPI.GetClipboardData(CF_ENHMETAFILE), Nothing)
+                    mf = New Metafile(hEMF, True)
+                End If
+            Finally
+                ClipboardAPI.CloseClipboard()
+            End Try
         End If
         Return mf
     End Function

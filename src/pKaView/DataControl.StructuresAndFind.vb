@@ -141,25 +141,14 @@ Partial Public Class DataControl
     Private Sub mnEditPasteMetafile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             ' Nothing is pasted unless StructureEditable is set, the clipboard opens and format 14
-            ' is present.
+            ' is present. The Metafile is a copy of the clipboard's, deleted when it is disposed.
             If StructureEditable Then
-                If ClipboardAPI.OpenClipboard(Me.Handle) Then
-                    ' The clipboard is closed again whatever happens once it is open.
-                    Try
-                        If (ClipboardAPI.IsClipboardFormatAvailable(ClipboardMetafileHelper.CF_ENHMETAFILE)) Then
-                            Dim hMeta As IntPtr
-                            hMeta = ClipboardAPI.GetClipboardData(ClipboardMetafileHelper.CF_ENHMETAFILE)
-                            ' The clipboard owns hMeta: the Metafile gets a copy, which it deletes
-                            ' when it is disposed (True as the second argument).
-                            Dim objMetafile As New Imaging.Metafile(DBHelper.CopyEnhMetaFile(hMeta, Nothing), True)
-                            DirectCast(System.Windows.Forms.Form.ActiveForm.ActiveControl, PictureBox).Image = _
-                                objMetafile
-                            Draw_pKaListBox(True, Me.ActiveControl)
-                            blDataChanged = True
-                        End If
-                    Finally
-                        ClipboardAPI.CloseClipboard()
-                    End Try
+                Dim objMetafile As Imaging.Metafile = ClipboardMetafileHelper.GetEnhMetaFileFromClipboard(Me.Handle)
+                If objMetafile IsNot Nothing Then
+                    DirectCast(System.Windows.Forms.Form.ActiveForm.ActiveControl, PictureBox).Image = _
+                        objMetafile
+                    Draw_pKaListBox(True, Me.ActiveControl)
+                    blDataChanged = True
                 End If
             End If
         Catch
